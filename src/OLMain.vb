@@ -163,8 +163,9 @@ Friend Class OLMain
         End If
       End If
     Next
-    ' A single recipient replaces the generic subject set above.
-    If intCount = 1 Then oMsg.Subject = "SMS Message to " & strToName
+    ' A single recipient replaces the multiple-recipients subject set above; the evaluation subject
+    ' stays.
+    If intCount = 1 And InStr(LCase(Account), "evaluation", 0) = 0 Then oMsg.Subject = "SMS Message to " & strToName
 
 
     If InStr(LCase(Account), "evaluation", 0) <> 0 Then
