@@ -110,9 +110,16 @@ Friend Class Driver
            End Sub
   End Function
 
-  ''' <summary>Clicks a column header of a list, as the user does.</summary>
-  Public Shared Sub ClickHeader(ByVal oList As ListView, ByVal intColumn As Integer)
-    GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oList, {New ColumnClickEventArgs(intColumn)})
+  ''' <summary>Raises an event of a control as the user's click does, e.g. OnColumnClick or OnDoubleClick.</summary>
+  Public Shared Sub Raise(ByVal oControl As Control, ByVal strMethod As String, ByVal oArgs As EventArgs)
+    oControl.GetType().GetMethod(strMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, {oArgs})
+  End Sub
+
+  ''' <summary>Selects the rows of a list whose first column is one of the names, and only those.</summary>
+  Public Shared Sub Pick(ByVal oList As ListView, ByVal ParamArray Names() As String)
+    For Each oItem As ListViewItem In oList.Items
+      oItem.Selected = Names.Contains(oItem.Text)
+    Next
   End Sub
 
   Public Shared Function Rows(ByVal oList As ListView) As String()

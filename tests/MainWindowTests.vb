@@ -67,9 +67,9 @@ Public Class MainWindowTests
     Dim strHeader As String = Nothing
     oRun.Run(Driver.Recipients("0772", "0773", "0771"),
              Sub()
-               Driver.ClickHeader(myFrmRef.ListView1, 1)
+               Driver.Raise(myFrmRef.ListView1, "OnColumnClick", New ColumnClickEventArgs(1))
                strFirst = Driver.Rows(myFrmRef.ListView1)
-               Driver.ClickHeader(myFrmRef.ListView1, 1)
+               Driver.Raise(myFrmRef.ListView1, "OnColumnClick", New ColumnClickEventArgs(1))
                strSecond = Driver.Rows(myFrmRef.ListView1)
                strHeader = myFrmRef.ListView1.Columns(1).Text
              End Sub)
