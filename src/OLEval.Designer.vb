@@ -33,7 +33,7 @@ Partial Class OLEval
         '
         Me.Command2.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Command2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Command2.Location = New System.Drawing.Point(240, 104)
+        Me.Command2.Location = New System.Drawing.Point(240, 120)
         Me.Command2.Name = "Command2"
         Me.Command2.Size = New System.Drawing.Size(89, 33)
         Me.Command2.TabIndex = 1
@@ -42,7 +42,7 @@ Partial Class OLEval
         'Command1
         '
         Me.Command1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Command1.Location = New System.Drawing.Point(144, 104)
+        Me.Command1.Location = New System.Drawing.Point(144, 120)
         Me.Command1.Name = "Command1"
         Me.Command1.Size = New System.Drawing.Size(89, 33)
         Me.Command1.TabIndex = 0
@@ -53,7 +53,7 @@ Partial Class OLEval
         Me.Label1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(8, 8)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(321, 89)
+        Me.Label1.Size = New System.Drawing.Size(321, 105)
         Me.Label1.TabIndex = 2
         Me.Label1.Text = "SMS for Outlook is in evaluation mode." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Each message goes to the first recipient only and is marked as an evaluation copy." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "To send in full, enter your account information via the settings button."
         '
@@ -63,7 +63,7 @@ Partial Class OLEval
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Command2
-        Me.ClientSize = New System.Drawing.Size(337, 145)
+        Me.ClientSize = New System.Drawing.Size(337, 161)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Command1)
         Me.Controls.Add(Me.Command2)

@@ -28,6 +28,7 @@ Friend Class OLMain
     ' The button stays disabled while the modal dialog is open.
     Command2.Enabled = False
     Call oContactsForm.ShowDialog()
+    oContactsForm.Dispose()
     Command2.Enabled = True
   End Sub
 
@@ -67,7 +68,7 @@ Friend Class OLMain
 
     ' Check for account information
     If InStr(LCase(Account), "evaluation", 0) Then
-      If AllowEvaluation = 0 Then Call oEval.ShowDialog() : Return
+      If AllowEvaluation = 0 Then Call oEval.ShowDialog() : oEval.Dispose() : Return
     End If
     ' Reset after the check, so each later send in evaluation mode goes through the dialog again
     ' unless the flag is set again.
@@ -219,6 +220,7 @@ Friend Class OLMain
     Dim oAccountForm As New OLAccount
     Command5.Enabled = False
     Call oAccountForm.ShowDialog()
+    oAccountForm.Dispose()
     Command5.Enabled = True
   End Sub
 
@@ -237,6 +239,7 @@ Friend Class OLMain
   Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
     Dim oTemplateForm As New OLTSSMSTemplates
     Call oTemplateForm.ShowDialog()
+    oTemplateForm.Dispose()
   End Sub
 
 

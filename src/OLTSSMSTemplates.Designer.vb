@@ -35,6 +35,7 @@ Partial Class OLTSSMSTemplates
         '
         'List1
         '
+        Me.List1.BackColor = System.Drawing.SystemColors.Window
         Me.List1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.List1.HorizontalScrollbar = True
         Me.List1.ItemHeight = 14

@@ -52,11 +52,9 @@ Friend Class Driver
     ' that the step before opened, and no sooner than 150 ms after the step before, so that a box
     ' that it closed has ended its loop; the timer only wakes the loops up.
     Dim datLast As Date = Date.MinValue
-    Dim oSeen As New HashSet(Of Form)
     Dim RunStep As EventHandler = Sub()
                                     If oQueue.Count = 0 OrElse (Date.Now - datLast).TotalMilliseconds < 150 Then Return
                                     Dim oStep As Action = oQueue.Dequeue()
-                                    oSeen.UnionWith(Application.OpenForms.Cast(Of Form)())
                                     datLast = Date.Now
                                     Try
                                       oStep()
@@ -72,10 +70,6 @@ Friend Class Driver
       OLGlobals.Main()
       RemoveHandler Application.Idle, RunStep
     End Using
-    ' Mono's finalizer of a form left undisposed fails and stops the test run from ending.
-    For Each oForm As Form In oSeen
-      oForm.Dispose()
-    Next
     If oError IsNot Nothing Then Throw New Exception("A step failed", oError)
   End Sub
 
