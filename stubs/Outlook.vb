@@ -95,37 +95,47 @@ Namespace Microsoft.Office.Interop.Outlook
     End Sub
   End Class
 
-  ''' <summary>The folders of a store or folder: GetFirst and GetNext, or Item from 1 to Count.</summary>
-  Public Class Folders
-    Private ReadOnly m_List As New List(Of MAPIFolder)
+  ''' <summary>The walk shared by Folders and Redemption's AddressEntries: Count, GetFirst and GetNext, or For Each.</summary>
+  Public Class ItemWalker(Of T As Class)
+    Implements IEnumerable
+    Friend ReadOnly List As New List(Of T)
     Private m_Next As Integer
 
-    Friend Sub Add(ByVal oFolder As MAPIFolder)
-      m_List.Add(oFolder)
+    Friend Sub Add(ByVal oItem As T)
+      List.Add(oItem)
     End Sub
 
     Public ReadOnly Property Count As Integer
       Get
-        Return m_List.Count
+        Return List.Count
       End Get
     End Property
 
-    Default Public ReadOnly Property Item(ByVal Index As Object) As MAPIFolder
-      Get
-        Return m_List(CInt(Index) - 1)
-      End Get
-    End Property
-
-    Public Function GetFirst() As MAPIFolder
+    Public Function GetFirst() As T
       m_Next = 0
       Return GetNext()
     End Function
 
-    Public Function GetNext() As MAPIFolder
-      If m_Next >= m_List.Count Then Return Nothing
+    Public Function GetNext() As T
+      If m_Next >= List.Count Then Return Nothing
       m_Next += 1
-      Return m_List(m_Next - 1)
+      Return List(m_Next - 1)
     End Function
+
+    Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+      Return List.GetEnumerator()
+    End Function
+  End Class
+
+  ''' <summary>The folders of a store or folder, with Item from 1 to Count.</summary>
+  Public Class Folders
+    Inherits ItemWalker(Of MAPIFolder)
+
+    Default Public ReadOnly Property Item(ByVal Index As Object) As MAPIFolder
+      Get
+        Return List(CInt(Index) - 1)
+      End Get
+    End Property
   End Class
 
   Public Class MAPIFolder

@@ -119,42 +119,15 @@ Namespace Redemption
     End Sub
   End Class
 
-  ''' <summary>Entries with Item from 0 to Count - 1, GetFirst and GetNext, or For Each.</summary>
+  ''' <summary>Entries with Item from 0 to Count - 1.</summary>
   Public Class AddressEntries
-    Implements IEnumerable
-    Private ReadOnly m_List As New List(Of AddressEntry)
-    Private m_Next As Integer
-
-    Friend Sub Add(ByVal oEntry As AddressEntry)
-      m_List.Add(oEntry)
-    End Sub
-
-    Public ReadOnly Property Count As Integer
-      Get
-        Return m_List.Count
-      End Get
-    End Property
+    Inherits ItemWalker(Of AddressEntry)
 
     Default Public ReadOnly Property Item(ByVal Index As Object) As AddressEntry
       Get
-        Return m_List(CInt(Index))
+        Return List(CInt(Index))
       End Get
     End Property
-
-    Public Function GetFirst() As AddressEntry
-      m_Next = 0
-      Return GetNext()
-    End Function
-
-    Public Function GetNext() As AddressEntry
-      If m_Next >= m_List.Count Then Return Nothing
-      m_Next += 1
-      Return m_List(m_Next - 1)
-    End Function
-
-    Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-      Return m_List.GetEnumerator()
-    End Function
   End Class
 
   Public Class AddressEntry
