@@ -3,8 +3,6 @@
 ' file named by the environment variable SMS_OUTLOOK_STORE (sample: stubs/SampleStore.xml), and
 ' writes each mail that is sent as one text file into the folder Outbox beside the store.
 ' Only the members that SMSForOutlook calls are here.
-Imports System.IO
-Imports System.Xml
 
 Namespace Microsoft.Office.Interop.Outlook
 

@@ -2,9 +2,6 @@
 ' reads distribution lists and address lists; it can't be had here. It works on the store of the
 ' Outlook stand-in (Outlook.vb). Only the members that SMSForOutlook calls are here; each class
 ' carries the ProgId that CreateObject asks for.
-Imports System.Runtime.InteropServices
-Imports System.Xml
-Imports Microsoft.Office.Interop.Outlook
 
 Namespace Redemption
 
