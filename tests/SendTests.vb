@@ -30,7 +30,6 @@ Public Class SendTests
     Assert.Single(strMails)
     Assert.StartsWith("To: gateway@sms.example" & vbCrLf & "Recipients: gateway@sms.example" & vbCrLf & "Subject: .NET SMS Message (Multiple recipients)" & vbCrLf & vbCrLf &
                       "To: 0771 (Unknown), 0772 (Unknown), " & vbCrLf & "Message: Meet atnoon" & vbCrLf, strMails(0))
-    Dim strVersion As Version = GetType(OLMain).Assembly.GetName().Version
     Assert.Equal({"SMS-AccountId:=acme", "SMS-SecurityKey:=secret", "SMS-Version:=" & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Revision,
                   "SMS-BPID:=0", "SMS-NamePrefix:=Dr", "SMS-DelayedSend:=" & strWhen, "SMS-Recp:=0771", "SMS-Recn:=Unknown", "SMS-Recp:=0772", "SMS-Recn:=Unknown",
                   "SMS-Body:=Meet atnoon", "SMS-Name:=Ann Lee"}, Fields(strMails(0)))
