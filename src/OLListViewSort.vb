@@ -15,9 +15,15 @@ Namespace OLListViewSort
     End Sub
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-      Dim intResult As Integer = String.Compare(CType(x, ListViewItem).SubItems(m_ColumnNumber).Text, CType(y, ListViewItem).SubItems(m_ColumnNumber).Text, True)
+      Dim intResult As Integer = String.Compare(ColumnText(x), ColumnText(y), True)
       If m_SortOrder = SortOrder.Descending Then Return -intResult
       Return intResult
+    End Function
+
+    ' Items are added before their sub-items, so an item may not have the column yet: it sorts as empty text
+    Private Function ColumnText(ByVal oItem As ListViewItem) As String
+      If m_ColumnNumber >= oItem.SubItems.Count Then Return ""
+      Return oItem.SubItems(m_ColumnNumber).Text
     End Function
 
   End Class

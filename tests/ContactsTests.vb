@@ -80,10 +80,17 @@ Public Class ContactsTests
                                                                strRows.Add(Driver.Rows(oList))
                                                              End Sub
     oRun.Run(OpenContacts, Stage("Brown, Bob", "Team", "Adams, Amy"),
-             Sub() Click(Dialog().lvw)(), Sub() Click(Dialog().lvw)(), Sub() Click(Dialog().lvw2)())
+             Sub() Click(Dialog().lvw)(), Sub() Click(Dialog().lvw)(), Sub() Click(Dialog().lvw2)(),
+             Sub()
+               Driver.Raise(Dialog().lvw, "OnColumnClick", New ColumnClickEventArgs(1))
+               Dialog().List1.SelectedItem = "Suppliers"
+               Dialog().List1.SelectedItem = "Contacts"
+               strRows.Add(Driver.Rows(Dialog().lvw))
+             End Sub)
     Assert.Equal({"Adams, Amy|0773", "Brown, Bob|0771", "Team|Contacts"}, strRows(0))
     Assert.Equal({"Team|Contacts", "Brown, Bob|0771", "Adams, Amy|0773"}, strRows(1))
     Assert.Equal({"Adams, Amy|0773", "Brown, Bob|0771", "Team|Contacts"}, strRows(2))
+    Assert.Equal({"Adams, Amy|0773", "Brown, Bob|0771", "Team|Contacts"}, strRows(3).OrderBy(Function(strRow) strRow))
   End Sub
 
   <Fact>

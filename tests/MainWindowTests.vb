@@ -65,6 +65,7 @@ Public Class MainWindowTests
     Dim strFirst() As String = Nothing
     Dim strSecond() As String = Nothing
     Dim strHeader As String = Nothing
+    Dim strAdded() As String = Nothing
     oRun.Run(Driver.Recipients("0772", "0773", "0771"),
              Sub()
                Driver.Raise(myFrmRef.ListView1, "OnColumnClick", New ColumnClickEventArgs(1))
@@ -72,10 +73,13 @@ Public Class MainWindowTests
                Driver.Raise(myFrmRef.ListView1, "OnColumnClick", New ColumnClickEventArgs(1))
                strSecond = Driver.Rows(myFrmRef.ListView1)
                strHeader = myFrmRef.ListView1.Columns(1).Text
-             End Sub)
+             End Sub,
+             Driver.Recipients("0774"),
+             Sub() strAdded = Driver.Rows(myFrmRef.ListView1))
     Assert.Equal({"Unknown|0771", "Unknown|0772", "Unknown|0773"}, strFirst)
     Assert.Equal({"Unknown|0773", "Unknown|0772", "Unknown|0771"}, strSecond)
     Assert.Equal("< Mobile", strHeader)
+    Assert.Equal({"Unknown|0771", "Unknown|0772", "Unknown|0773", "Unknown|0774"}, strAdded.OrderBy(Function(strRow) strRow))
   End Sub
 
   <Fact>
