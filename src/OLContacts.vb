@@ -29,9 +29,14 @@ Friend Class OLContacts
 			If li.Selected Then
 				' FindItemWithText throws when startIndex 0 is not a valid index, so an empty list
 				' must not be searched. Its match is a case-insensitive prefix match on any
-				' column.
+				' column. Lists share their source's name in the second column, so a list is
+				' looked for by the entry ID in Tag.
 				If lvw2.Items.Count <> 0 Then
-					itmExists = lvw2.FindItemWithText(li.SubItems(1).Text, True, 0)
+					If li.ImageKey = "Distribution" Then
+						itmExists = lvw2.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(oItm) oItm.Tag = li.Tag)
+					Else
+						itmExists = lvw2.FindItemWithText(li.SubItems(1).Text, True, 0)
+					End If
 				End If
 				
 				If itmExists Is Nothing Then
@@ -128,8 +133,12 @@ Friend Class OLContacts
 
                 ' Resume Next covers this whole branch up to the GoTo 0. A member that fails to
                 ' resolve is skipped and the loop carries on. A failed GetItemFromID leaves dlItem
-                ' as Nothing, and the colDistList lookup below is then used instead.
+                ' as Nothing, and the colDistList lookup below is then used instead. A failed
+                ' assignment keeps the old value, so the previous list's item and members are
+                ' cleared first.
                 On Error Resume Next
+                dlItem = Nothing
+                entries = New Object() {}
                 Mapi = CreateObject("Redemption.MAPIUtils")
                 DL = CreateObject("Redemption.SafeDistList")
                 dlItem = olNS.GetItemFromID(li.Tag)

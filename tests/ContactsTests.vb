@@ -2,6 +2,8 @@
 Public Class ContactsTests
 
   Private Shared ReadOnly OpenContacts As Action = Sub() myFrmRef.Command2.PerformClick()
+  ''' <summary>The test store with a second list, Crew, in the folder Contacts.</summary>
+  Private Shared ReadOnly TwoLists As String = Driver.Store.Replace("</distlist>", "</distlist><distlist id=""11"" name=""Crew""><member id=""21"" /></distlist>")
 
   Private Shared Function Dialog() As OLContacts
     Return Driver.Open(Of OLContacts)()
@@ -46,14 +48,14 @@ Public Class ContactsTests
   <Fact>
   Public Sub AddAndADoubleClickStageTheSelectedRowsOnce()
     Dim oRun As New Driver(Driver.Saved)
+    File.WriteAllText(Environment.GetEnvironmentVariable("SMS_OUTLOOK_STORE"), TwoLists)
     Dim strRows() As String = Nothing
     oRun.Run(OpenContacts, Stage("Brown, Bob", "Adams, Amy"), Stage("Brown, Bob"),
              Sub()
                Driver.Pick(Dialog().lvw, "Team")
                Driver.Raise(Dialog().lvw, "OnDoubleClick", EventArgs.Empty)
-               strRows = Driver.Rows(Dialog().lvw2)
-             End Sub)
-    Assert.Equal({"Brown, Bob|0771", "Adams, Amy|0773", "Team|Contacts"}, strRows)
+             End Sub, Stage("Team", "Crew"), Sub() strRows = Driver.Rows(Dialog().lvw2))
+    Assert.Equal({"Brown, Bob|0771", "Adams, Amy|0773", "Team|Contacts", "Crew|Contacts"}, strRows)
   End Sub
 
   <Fact>
@@ -111,6 +113,22 @@ Public Class ContactsTests
     Assert.False(blnOpen)
     Assert.Equal({"Unknown|0771", "Adams, Amy|0773", "Fox, Fred|0781"}, strRows)
     Assert.Empty(oRun.Boxes)
+  End Sub
+
+  <Fact>
+  Public Sub SelectTakesAListThatOutlookNoLongerFindsFromTheLoadedFolder()
+    Dim oRun As New Driver(Driver.Saved)
+    Dim strStore As String = Environment.GetEnvironmentVariable("SMS_OUTLOOK_STORE")
+    File.WriteAllText(strStore, TwoLists)
+    Dim strRows() As String = Nothing
+    oRun.Run(OpenContacts, Stage("Team", "Crew"),
+             Sub()
+               ' Crew is gone from Outlook after the dialog loaded it, and Select shows "dlitem is nothing".
+               File.WriteAllText(strStore, Driver.Store)
+               olNS = New Microsoft.Office.Interop.Outlook.Application().Session
+               Dialog().Command2.PerformClick()
+             End Sub, oRun.Answer(), Sub() strRows = Driver.Rows(myFrmRef.ListView1))
+    Assert.Equal({"Brown, Bob|0771", "Adams, Amy|0773", "Fox, Fred|0781"}, strRows)
   End Sub
 
   <Fact>
