@@ -54,14 +54,14 @@ Friend Class OLMain
 
     ' See first if message has been entered
     If Text1.Text = "" Then
-      MsgBox("You must enter the message text...", 48, "No Message")
+      MsgBox("You must enter the message text...", MsgBoxStyle.Exclamation, "No Message")
       Text1.Focus()
       Exit Sub
     End If
 
     ' Check if valid mobile numbers present
     If ListView1.Items.Count = 0 Then
-      MsgBox("There are no recipients to send to...", 48, "No Recipients")
+      MsgBox("There are no recipients to send to...", MsgBoxStyle.Exclamation, "No Recipients")
       Text2.Focus()
       Exit Sub
     End If
@@ -74,19 +74,19 @@ Friend Class OLMain
     ' unless the flag is set again.
     AllowEvaluation = 0
     If Account = "" Then
-      MsgBox("There is no account information. Please use the settings button and supply the information required and try again...", 48, "No Account")
+      MsgBox("There is no account information. Please use the settings button and supply the information required and try again...", MsgBoxStyle.Exclamation, "No Account")
       Command5.Focus()
       Exit Sub
     End If
 
     ' Check for mail address
     If MailAddress = "" Then
-      MsgBox("There is no mail address to send to. You need help from the system suppliers and we cannot procede...", 48, "No Mail Address")
+      MsgBox("There is no mail address to send to. You need help from the system suppliers and we cannot procede...", MsgBoxStyle.Exclamation, "No Mail Address")
       Exit Sub
     End If
 
     ' Check if delayed send is ok
-    If Check1.CheckState <> 0 Then
+    If Check1.CheckState <> CheckState.Unchecked Then
       ' Make sure selected date is within predefined window
     End If
 
@@ -96,7 +96,7 @@ Friend Class OLMain
     ' on before any later step.
     oMsg = CreateObject("Redemption.SafeMailItem")
     If Err.Number <> 0 Then
-      MsgBox("You do not appear to be using Outlook with Microsoft Exchange. This version is designed to be used with Outlook and Exchange only. " & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "You will need to download and install the stand-alone version if you you wish to send SMS messages.", 48, "Outlook without Exchange")
+      MsgBox("You do not appear to be using Outlook with Microsoft Exchange. This version is designed to be used with Outlook and Exchange only. " & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "You will need to download and install the stand-alone version if you you wish to send SMS messages.", MsgBoxStyle.Exclamation, "Outlook without Exchange")
       On Error GoTo 0
       Exit Sub
     End If
@@ -134,7 +134,7 @@ Friend Class OLMain
     If ReplaceName <> "" Then
       strTXT = strTXT & "SMS-ReplaceName:=" & ReplaceName & Chr(13) & Chr(10)
     End If
-    If Check1.CheckState <> 0 Then
+    If Check1.CheckState <> CheckState.Unchecked Then
       strTXT = strTXT & "SMS-DelayedSend:=" & Me.DateTimePicker1.Value.ToString("dd MMM, yyyy HH:mm") & Chr(13) & Chr(10)
     End If
 
@@ -204,7 +204,7 @@ Friend Class OLMain
     Text1.Text = ""
     Text2.Text = ""
     Text2.Focus()
-    Check1.CheckState = 0
+    Check1.CheckState = CheckState.Unchecked
 
   End Sub
 
@@ -275,7 +275,7 @@ Friend Class OLMain
       i = SetValue("SMSForOutlook", "NewBar", "0")
       i = SetValue("SMSForOutlook", "ShowAccount", "1")
       Holder = "1"
-      MsgBox("The application has been initialised for the current Windows user account..." & Chr(13) & Chr(10) & "You are in evaluation mode..." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "You will need to enter your account information via the settings button...", 48, "Initialisation")
+      MsgBox("The application has been initialised for the current Windows user account..." & Chr(13) & Chr(10) & "You are in evaluation mode..." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & "You will need to enter your account information via the settings button...", MsgBoxStyle.Exclamation, "Initialisation")
     End If
     Account = GetValue("SMSForOutlook", "Account")
     Password = GetValue("SMSForOutlook", "Password")

@@ -27,7 +27,7 @@ Friend Class OLTSSMSTemplates
 	' A line break in the message is kept as a space, so each template stays one line.
 	Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
 		If myFrmRef.Text1.Text = "" Then
-			MsgBox("There is no message to save as a template...", 48, "No Message")
+			MsgBox("There is no message to save as a template...", MsgBoxStyle.Exclamation, "No Message")
 			Exit Sub
 		End If
 		List1.Items.Add(Replace(myFrmRef.Text1.Text, Chr(13) & Chr(10), " "))
