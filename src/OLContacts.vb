@@ -150,7 +150,7 @@ Friend Class OLContacts
                 If dlItem Is Nothing Then
                     ' we have a dist list
                     For Each olItm In colDistList
-                        If CType(olItm, Outlook.DistListItem).EntryID = li.Tag Then
+                        If olItm.EntryID = li.Tag Then
                             dlItem = olItm
                             Exit For
                         End If
@@ -205,7 +205,7 @@ Friend Class OLContacts
                                     Newitm.Text = Replace(contact.FileAs, vbCrLf, "")
                                     Newitm.ImageKey = "Envelope"
                                     Newitm.Tag = contact.Entryid
-                                    Newitm.SubItems.Add((mobphone))
+                                    Newitm.SubItems.Add(mobphone)
                                 End If
                             End If
                         End If

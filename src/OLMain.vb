@@ -249,7 +249,7 @@ Friend Class OLMain
 
     GlobName = olNS.CurrentUser.Name
 
-    Label1.Text = "Message (max. " & CStr(160) & " chars)"
+    Label1.Text = "Message (max. 160 chars)"
 
     ListView1.View = System.Windows.Forms.View.Details
 
