@@ -59,9 +59,6 @@ Friend Class OLContacts
 	''' </summary>
 	Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
 		
-		Dim olm As OLMain
-		olm = New OLMain
-		
 		Dim GalEntry As Object
 		Dim entryid As String
 		Dim findItm As Object
