@@ -41,7 +41,7 @@ Friend Class OLMain
     Dim oMailItem As Object
     Dim oEval As New OLEval
     Dim oItem As ListViewItem
-    Dim ToString As String
+    Dim strSummary As String
     Dim strToName As String
     Dim intCount As Short
 
@@ -119,7 +119,7 @@ Friend Class OLMain
     strTXT = ""
 
     ' Build the short string
-    ToString = "To: "
+    strSummary = "To: "
 
     ' Each field is one "key:=value" line ending in CR LF; recipient and body values have CR LF
     ' removed so a field cannot span lines.
@@ -159,7 +159,7 @@ Friend Class OLMain
           intCount = intCount + 1
           strTXT = strTXT & "SMS-Recp:=" & Replace(oItem.SubItems(1).Text, Chr(13) & Chr(10), "") & Chr(13) & Chr(10)
           strTXT = strTXT & "SMS-Recn:=" & Replace(oItem.Text, Chr(13) & Chr(10), "") & Chr(13) & Chr(10)
-          ToString = ToString & oItem.SubItems(1).Text & " (" & oItem.Text & "), "
+          strSummary = strSummary & oItem.SubItems(1).Text & " (" & oItem.Text & "), "
           intTrialFlag = -1
         End If
       End If
@@ -179,14 +179,14 @@ Friend Class OLMain
       End If
     End If
 
-    ToString = ToString & Chr(13) & Chr(10) & "Message: " & Replace(Text1.Text, Chr(13) & Chr(10), "") & Chr(13) & Chr(10)
+    strSummary = strSummary & Chr(13) & Chr(10) & "Message: " & Replace(Text1.Text, Chr(13) & Chr(10), "") & Chr(13) & Chr(10)
 
     strTXT = strTXT & "SMS-Body:=" & Replace(Text1.Text, Chr(13) & Chr(10), "") & Chr(13) & Chr(10)
     strTXT = strTXT & "SMS-Name:=" & GlobName & Chr(13) & Chr(10)
 
     ' The readable summary comes first, then the encrypted field block between the two marker
     ' lines.
-    oMsg.Body = ToString & "=====Start TxT encryption======" & Chr(13) & Chr(10) & MyEncrypt(strTXT) & Chr(13) & Chr(10) & "=====End TxT encryption======"
+    oMsg.Body = strSummary & "=====Start TxT encryption======" & Chr(13) & Chr(10) & MyEncrypt(strTXT) & Chr(13) & Chr(10) & "=====End TxT encryption======"
 
     ' Send the message and clean up
     oMsg.Save()
